@@ -14,8 +14,6 @@ Namespace AxOposCashDrawer_CCO
         End Sub
     End Class
 
-    Public Delegate Sub _IOPOSCashDrawerEvents_StatusUpdateEventEventHandler(ByVal sender As Object, ByVal e As _IOPOSCashDrawerEvents_StatusUpdateEventEvent)
-
     Public Class AxOPOSCashDrawer
         Inherits Control
         Implements ISupportInitialize
@@ -38,7 +36,7 @@ Namespace AxOposCashDrawer_CCO
         Private m_WasOpened As Boolean
         Private WithEvents m_Watch As New Timer With {.Interval = 200}
 
-        Public Event StatusUpdateEvent As _IOPOSCashDrawerEvents_StatusUpdateEventEventHandler
+        Public Event StatusUpdateEvent(ByVal sender As Object, ByVal e As _IOPOSCashDrawerEvents_StatusUpdateEventEvent)
 
         Public Property OcxState As AxHost.State
         Public Property ResultCode As Integer
