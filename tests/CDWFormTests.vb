@@ -111,10 +111,15 @@ Public Class CDWFormTests
 
     <Fact>
     Public Sub StatusUpdate_FollowsADrawerShutByHandAndGoneOffline()
-        Dim form As CDWForm = Start("open", "closed")
+        Dim form As CDWForm = Start("open 202", "closed")
         Assert.Equal("Set DrawerOpened = TRUE", form.CDW1DwState.Text)
+        form.CDW1btnOpenDrawer.PerformClick()
+        Assert.True(form.CDW1btnExplain.Enabled)
         SetDrawer(1, "closed")
         Assert.True(WaitFor(Function() form.CDW1DwState.Text = "Set DrawerOpened = FALSE"))
+        ' The status update replaces the error shown before it.
+        Assert.Equal("", form.CDW1RetValue2.Text)
+        Assert.False(form.CDW1btnExplain.Enabled)
 
         SetDrawer(1, "offline")
         Assert.True(WaitFor(Function() form.CDW1RetValue1.Text = "Set Drawer = load"))
