@@ -155,7 +155,7 @@ Friend Class CDWForm
 		' bOpenMethod marks the error as coming from Open.
 		rc = CDW.Open(LogicalName)
 		If rc <> 0 Then
-			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & 20203)
+			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & 20204)
 			bOpenMethod = True
 			DisplayError_Proc(rc, RetValue1Msg, CdwNo, bOpenMethod)
 			Open_Proc = False

@@ -90,7 +90,7 @@ Public Class CDWFormTests
         form = Start("closed", Nothing)
         Assert.Equal("Set DrawerOpened = FALSE", form.CDW1DwState.Text)
         Assert.False(form.CDW2btnOpenDrawer.Visible)
-        Assert.Equal("0000 : Success", form.CDW2RetValue1.Text)
+        Assert.Equal("0001 : Error", form.CDW2RetValue1.Text)
         Assert.Equal("Return Code: OPOS_E_NOEXIST", form.CDW2RetValue2.Text)
         Assert.True(IsRed(form.CDW2RetValue2))
         Assert.True(form.CDW2btnExplain.Enabled)
