@@ -104,7 +104,7 @@ Public Class CDWFormTests
         Assert.True(WaitFor(Function() form.CDW1DwState.Text = "Set DrawerOpened = TRUE"))
 
         form.CDW2btnOpenDrawer.PerformClick()
-        Assert.Equal("1.OpenDrawer Success", form.CDW2RetValue1.Text)
+        Assert.Equal("1.OpenDrawer Failure", form.CDW2RetValue1.Text)
         Assert.Equal("Return Code: OPOS_E_EXTENDED(OPOS_CALTETIX_ECASH_SYSTEM)", form.CDW2RetValue2.Text)
         Assert.True(IsRed(form.CDW2RetValue2))
     End Sub

@@ -384,7 +384,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Looks up a localized string similar to 1.OpenDrawer Success.
+        '''  Looks up a localized string similar to 1.OpenDrawer Failure.
         '''</summary>
         Friend ReadOnly Property str30008() As String
             Get
