@@ -762,10 +762,10 @@ Friend Class CDWForm
 
 		nDevice = 3
 		CaptionName = Me.CaptionSet_Proc(nDevice)
-		' This check runs before Me.Text is set. If a window titled "form" exists, it is brought
-		' forward and End stops this process at once. FormClosed does not run, and no device has
-		' been opened yet.
-		handle = FindWindow(vbNullString, "form")
+		' This check runs before Me.Text is set, so only a copy already running carries the caption.
+		' If one exists, it is brought forward and End stops this process at once. FormClosed does
+		' not run, and no device has been opened yet.
+		handle = FindWindow(vbNullString, CaptionName)
 		If handle Then
 			SetForegroundWindow((handle))
 			End

@@ -160,22 +160,21 @@ Public Class CDWFormTests
     End Sub
 
     <Fact>
-    Public Sub AlreadyRunning_EndsAtOnceWhileAWindowTitledFormExists()
+    Public Sub AlreadyRunning_ASecondCopyEndsAtOnce()
         SetDrawer(1, "closed")
         SetDrawer(2, "closed")
         Dim program As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CDWSample.exe")
 
-        Using started As Process = Process.Start("mono", """" & program & """")
+        ' A form of an earlier test may linger on the display until the message loop runs.
+        Assert.True(WaitFor(Function() FindWindow(Nothing, "Cash Drawer Test") = 0))
+        Using first As Process = Process.Start("mono", """" & program & """")
             Assert.True(WaitFor(Function() FindWindow(Nothing, "Cash Drawer Test") <> 0))
-            started.Kill()
-        End Using
-
-        Using other As New Form With {.Text = "form"}
-            other.Show()
-            Application.DoEvents()
-            Using started As Process = Process.Start("mono", """" & program & """")
-                Assert.True(started.WaitForExit(15000))
-                Assert.Equal(0, started.ExitCode)
+            Using second As Process = Process.Start("mono", """" & program & """")
+                Dim ended As Boolean = second.WaitForExit(15000)
+                If Not ended Then second.Kill()
+                first.Kill()
+                Assert.True(ended)
+                Assert.Equal(0, second.ExitCode)
             End Using
         End Using
     End Sub
