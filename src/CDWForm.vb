@@ -39,7 +39,7 @@ Friend Class CDWForm
 		Dim rc As Boolean
 
 		' デバイスオープンからENABLE状態にするまでの処理
-		rc = Open_Proc(1)
+		rc = Open_Proc(CDW1_NO)
 		If rc = False Then
 			Exit Sub
 		End If
@@ -59,9 +59,9 @@ Friend Class CDWForm
 		CDW1btnOpenDrawer.Visible = True
 
 		' コントロールに値設定
-		CDW1static1.Text = My.Resources.ResourceManager.GetString("str" & 30001)
-		' Resource keys are built from numbers, so 30000 looks up the string "str30000".
-		CDW1btnOpenDrawer.Text = My.Resources.ResourceManager.GetString("str" & 30000)
+		CDW1static1.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_OP)
+		' Resource keys are built from the ids, so IDS_CDW_DLG_OPENDRAWER (30000) looks up "str30000".
+		CDW1btnOpenDrawer.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_OPENDRAWER)
 
 		' CapStatus 判定
 		rc = CDW1.CapStatus
@@ -70,7 +70,7 @@ Friend Class CDWForm
 		If rc = True Then
 			'CapStatus をサポートしている場合
 			CDW1static2.Visible = True
-			CDW1static2.Text = My.Resources.ResourceManager.GetString("str" & 30002)
+			CDW1static2.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_STA)
 			CDW1DwState.Visible = True
 
 			'DrawerOpend プロパティ取得
@@ -78,7 +78,7 @@ Friend Class CDWForm
 
 			'OpenStatus 表示
 			'OPOS_TRUE（TRUE）：開放状態, OPOS_FALSE（FALSE）：閉鎖状態
-			OpenStatusDisplay_Proc(If(rc, 1, 0), 1)
+			OpenStatusDisplay_Proc(If(rc, 1, 0), CDW1_NO)
 		End If
 
 	End Sub
@@ -89,7 +89,7 @@ Friend Class CDWForm
 		Dim rc As Boolean
 
 		' デバイスオープンからENABLE状態にするまでの処理
-		rc = Open_Proc(2)
+		rc = Open_Proc(CDW2_NO)
 		If rc = False Then
 			Exit Sub
 		End If
@@ -108,8 +108,8 @@ Friend Class CDWForm
 		CDW2btnOpenDrawer.Visible = True
 
 		' コントロールに値設定
-		CDW2static1.Text = My.Resources.ResourceManager.GetString("str" & 30001)
-		CDW2btnOpenDrawer.Text = My.Resources.ResourceManager.GetString("str" & 30000)
+		CDW2static1.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_OP)
+		CDW2btnOpenDrawer.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_OPENDRAWER)
 
 		' CapStatus 判定
 		rc = CDW2.CapStatus
@@ -117,7 +117,7 @@ Friend Class CDWForm
 			'CapStatus をサポートしている場合
 
 			CDW2static2.Visible = True
-			CDW2static2.Text = My.Resources.ResourceManager.GetString("str" & 30002)
+			CDW2static2.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_STA)
 
 			'CDWState 表示
 			CDW2DwState.Visible = True
@@ -126,7 +126,7 @@ Friend Class CDWForm
 
 			'OpenStatus 表示
 			'OPOS_TRUE（TRUE）：開放状態, OPOS_FALSE（FALSE）：閉鎖状態
-			OpenStatusDisplay_Proc(If(rc, 1, 0), 2)
+			OpenStatusDisplay_Proc(If(rc, 1, 0), CDW2_NO)
 		End If
 	End Sub
 
@@ -141,12 +141,12 @@ Friend Class CDWForm
 		Dim LogicalName As String
 		Dim bOpenMethod As Boolean
 
-		If CdwNo = 1 Then
+		If CdwNo = CDW1_NO Then
 			CDW = CDW1
-			LogicalName = "CALTETIX.CDW.1"
-		ElseIf CdwNo = 2 Then
+			LogicalName = DeviceName1
+		ElseIf CdwNo = CDW2_NO Then
 			CDW = CDW2
-			LogicalName = "CALTETIX.CDW.2"
+			LogicalName = DeviceName2
 		Else
 			Exit Function
 		End If
@@ -154,8 +154,8 @@ Friend Class CDWForm
 		' A return of 0 means success. On failure nothing was opened, so Close is not called, and
 		' bOpenMethod marks the error as coming from Open.
 		rc = CDW.Open(LogicalName)
-		If rc <> 0 Then
-			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & 20204)
+		If rc <> OPOS_SUCCESS Then
+			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0204)
 			bOpenMethod = True
 			DisplayError_Proc(rc, RetValue1Msg, CdwNo, bOpenMethod)
 			Open_Proc = False
@@ -163,13 +163,13 @@ Friend Class CDWForm
 		End If
 
 		'ENABLED にされるまで処理待ちに入る。
-		CDW.PowerNotify = 1
+		CDW.PowerNotify = OPOS_PN_ENABLED
 
 		' PowerNotify may only be changed while the device is disabled, so it is set before
 		' DeviceEnabled. A property set returns nothing, so its result is read from ResultCode.
 		rc = CDW.ResultCode
-		If rc <> 0 Then
-			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & 20207)
+		If rc <> OPOS_SUCCESS Then
+			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0207)
 			bOpenMethod = False
 
 			DisplayError_Proc(rc, RetValue1Msg, CdwNo, bOpenMethod)
@@ -187,8 +187,8 @@ Friend Class CDWForm
 		' Enabling is checked the same way. After a failure here the device is closed and stays
 		' disabled.
 		rc = CDW.ResultCode
-		If rc <> 0 Then
-			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & 20205)
+		If rc <> OPOS_SUCCESS Then
+			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0205)
 			bOpenMethod = False
 
 			DisplayError_Proc(rc, RetValue1Msg, CdwNo, bOpenMethod)
@@ -202,13 +202,13 @@ Friend Class CDWForm
 
 	Private Sub CDW1_StatusUpdateEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxOposCashDrawer_CCO._IOPOSCashDrawerEvents_StatusUpdateEventEvent) Handles CDW1.StatusUpdateEvent
 
-		StsUpEventProc(1)
+		StsUpEventProc(CDW1_NO)
 
 	End Sub
 
 	Private Sub CDW2_StatusUpdateEvent(ByVal sender As System.Object, ByVal e As AxOposCashDrawer_CCO._IOPOSCashDrawerEvents_StatusUpdateEventEvent) Handles CDW2.StatusUpdateEvent
 
-		StsUpEventProc(2)
+		StsUpEventProc(CDW2_NO)
 
 	End Sub
 
@@ -224,11 +224,11 @@ Friend Class CDWForm
 
 		Dim CDW As AxOposCashDrawer_CCO.AxOPOSCashDrawer
 
-		If CdwNo = 1 Then
+		If CdwNo = CDW1_NO Then
 			CDW = CDW1
 			' Every status update clears the message area, so an error shown earlier is replaced.
 			CDW1_MsgAreaInit_Proc()
-		ElseIf CdwNo = 2 Then
+		ElseIf CdwNo = CDW2_NO Then
 			CDW = CDW2
 			CDW2_MsgAreaInit_Proc()
 		Else
@@ -238,15 +238,15 @@ Friend Class CDWForm
 		rc = CDW.CapStatus
 		If rc = True Then
 
-			' A value of 1 means power notification is enabled, so PowerState is meaningful only
+			' OPOS_PN_ENABLED means power notification is enabled, so PowerState is meaningful only
 			' in this branch.
 			Select Case CDW.PowerNotify
-				Case 1
+				Case OPOS_PN_ENABLED
 					lPowerState = CDW.PowerState
-					' 2004 means off or offline. Then the offline message is shown instead of the
+					' OPOS_PS_OFF_OFFLINE means off or offline. Then the offline message is shown instead of the
 					' drawer state, which cannot be read from the device.
-					If lPowerState = 2004 Then
-						OpenStatusDisplay_Proc(2004, CdwNo)
+					If lPowerState = OPOS_PS_OFF_OFFLINE Then
+						OpenStatusDisplay_Proc(OPOS_PS_OFF_OFFLINE, CdwNo)
 					Else
 						rc = CDW.DrawerOpened
 						If rc = True Then
@@ -272,14 +272,14 @@ Friend Class CDWForm
 	End Sub
 
 	''' <summary>
-	''' The status codes are 1 for open, 0 for closed and 2004 for off or offline. Any other value
-	''' changes nothing on screen.
+	''' The status codes are 1 for open, 0 for closed and OPOS_PS_OFF_OFFLINE for off or offline.
+	''' Any other value changes nothing on screen.
 	''' </summary>
 	Private Sub OpenStatusDisplay_Proc(ByRef lStatus As Integer, ByVal CdwNo As Integer)
 
-		If CdwNo = 1 Then
+		If CdwNo = CDW1_NO Then
 			OpenStatusDisplayProc_CDW1(lStatus)
-		ElseIf CdwNo = 2 Then
+		ElseIf CdwNo = CDW2_NO Then
 			OpenStatusDisplayProc_CDW2(lStatus)
 		End If
 
@@ -290,7 +290,7 @@ Friend Class CDWForm
 		Dim OpenStatusMsg As String
 
 		If lStatus = 1 Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 20201)
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 
 			' FromOle(0) is black and FromOle(255) is red, because OLE colors store red in the low
 			' byte.
@@ -300,13 +300,13 @@ Friend Class CDWForm
 			CDW1RetValue1.Text = OpenStatusMsg
 			CDW1RetValue2.Text = ""
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 30003)
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_02)
 			CDW1DwState.Text = OpenStatusMsg
 		End If
 
 		If lStatus = 0 Then
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 20201)
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 
 			CDW1RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 			CDW1RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
@@ -314,14 +314,14 @@ Friend Class CDWForm
 			CDW1RetValue1.Text = OpenStatusMsg
 			CDW1RetValue2.Text = ""
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 30004)
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_03)
 			CDW1DwState.Text = OpenStatusMsg
 		End If
 
 		' For offline, the second line and the drawer state box keep their previous text. Only the
 		' first line turns red.
-		If lStatus = 2004 Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 30009)
+		If lStatus = OPOS_PS_OFF_OFFLINE Then
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_04)
 
 			CDW1RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
 			CDW1RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
@@ -337,7 +337,7 @@ Friend Class CDWForm
 		Dim OpenStatusMsg As String
 
 		If lStatus = 1 Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 20201)
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 
 			CDW2RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 			CDW2RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
@@ -345,12 +345,12 @@ Friend Class CDWForm
 			CDW2RetValue1.Text = OpenStatusMsg
 			CDW2RetValue2.Text = ""
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 30003)
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_02)
 			CDW2DwState.Text = OpenStatusMsg
 		End If
 
 		If lStatus = 0 Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 20201)
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 
 			CDW2RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 			CDW2RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
@@ -358,12 +358,12 @@ Friend Class CDWForm
 			CDW2RetValue1.Text = OpenStatusMsg
 			CDW2RetValue2.Text = ""
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 30004)
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_03)
 			CDW2DwState.Text = OpenStatusMsg
 		End If
 
-		If lStatus = 2004 Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & 30009)
+		If lStatus = OPOS_PS_OFF_OFFLINE Then
+			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_04)
 
 			CDW2RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
 			CDW2RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
@@ -386,10 +386,10 @@ Friend Class CDWForm
 		Dim CDW As AxOposCashDrawer_CCO.AxOPOSCashDrawer
 
 		' メソッド呼び出し
-		If CdwNo = 1 Then
+		If CdwNo = CDW1_NO Then
 			CDW = CDW1
 			CDW1_MsgAreaInit_Proc()
-		ElseIf CdwNo = 2 Then
+		ElseIf CdwNo = CDW2_NO Then
 			CDW = CDW2
 			CDW2_MsgAreaInit_Proc()
 		Else
@@ -399,8 +399,8 @@ Friend Class CDWForm
 		' A return of 0 is success. Any other code is shown with its text, and the code is stored
 		' for the Detail button.
 		lError = CDW.OpenDrawer()
-		If lError <> 0 Then
-			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & 30008)
+		If lError <> OPOS_SUCCESS Then
+			RetValue1Msg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_01)
 			bOpenMethod = False
 			DisplayError_Proc(lError, RetValue1Msg, CdwNo, bOpenMethod)
 			Exit Sub
@@ -408,13 +408,13 @@ Friend Class CDWForm
 	End Sub
 	Private Sub CDW1_btnOpenDrawer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CDW1btnOpenDrawer.Click
 
-		OpenDrawer_Proc(1)
+		OpenDrawer_Proc(CDW1_NO)
 
 	End Sub
 
 	Private Sub CDW2_btnOpenDrawer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CDW2btnOpenDrawer.Click
 
-		OpenDrawer_Proc(2)
+		OpenDrawer_Proc(CDW2_NO)
 
 	End Sub
 
@@ -441,7 +441,7 @@ Friend Class CDWForm
 	End Sub
 
 	''' <summary>
-	''' Reads a locale value for the user default locale, which is 1024.
+	''' Reads a locale value for the user default locale (LOCALE_USER_DEFAULT).
 	''' </summary>
 	Public Function GetInfo(ByVal lInfo As Integer) As String
 		Dim L As String
@@ -450,7 +450,7 @@ Friend Class CDWForm
 
 		' A buffer of 256 null characters receives the text.
 		Ret = New String(Chr(0), 256)
-		stResult = GetLocaleInfo(1024, lInfo, Ret, Len(Ret)) 'Get Language information
+		stResult = GetLocaleInfo(LOCALE_USER_DEFAULT, lInfo, Ret, Len(Ret)) 'Get Language information
 		If stResult > 0 Then
 			' The count returned includes the terminating null. For example, a return of 4 keeps 3
 			' characters. A return of 0 means failure and gives an empty string.
@@ -526,7 +526,7 @@ Friend Class CDWForm
 		Dim RetValue1Msg As String
 
 		CDW1btnExplain.Enabled = False
-		RetValue1Msg = My.Resources.ResourceManager.GetString("str" & 20201)
+		RetValue1Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 
 		CDW1RetValue1.Text = RetValue1Msg
 		CDW1RetValue2.Text = ""
@@ -537,7 +537,7 @@ Friend Class CDWForm
 		Dim RetValue1Msg As String
 
 		CDW2btnExplain.Enabled = False
-		RetValue1Msg = My.Resources.ResourceManager.GetString("str" & 20201)
+		RetValue1Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 
 		CDW2RetValue1.Text = RetValue1Msg
 		CDW2RetValue2.Text = ""
@@ -549,9 +549,9 @@ Friend Class CDWForm
 	''' </summary>
 	Private Sub DisplayError_Proc(ByRef lError As Integer, ByRef RetValue1Msg As String, ByVal CdwNo As Integer, Optional ByRef bOpenMethod As Boolean = False)
 
-		If CdwNo = 1 Then
+		If CdwNo = CDW1_NO Then
 			DisplayError_CDW1(lError, RetValue1Msg, bOpenMethod)
-		ElseIf CdwNo = 2 Then
+		ElseIf CdwNo = CDW2_NO Then
 			DisplayError_CDW2(lError, RetValue1Msg, bOpenMethod)
 		End If
 
@@ -575,7 +575,7 @@ Friend Class CDWForm
 		RetValue2MsgEx = Common.ConvertErrorCode(lError)
 
 		' ResultCodeExtendedが設定されている場合
-		If (lError = 114) Then
+		If (lError = OPOS_E_EXTENDED) Then
 
 			' ResultCodeExtended取得
 			lErrorEx = CDW1.ResultCodeExtended
@@ -585,17 +585,17 @@ Friend Class CDWForm
 		End If
 
 		' RetValue2Msgに"リターンコード:"をセット
-		RetValue2Msg = My.Resources.ResourceManager.GetString("str" & 20101)
-		' The result is the string "str20101", then the return code text, then the extended text
-		' in parentheses when the code is 114.
+		RetValue2Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0101)
+		' The result is the text of str20101, then the return code text, then the extended text
+		' in parentheses when the code is OPOS_E_EXTENDED.
 		RetValue2Msg = RetValue2Msg & RetValue2MsgEx
 
 		CDW1RetValue2.Text = RetValue2Msg
 
 		' エラーコードの保存
 		m_lErrorSave1 = lError
-		' lErrorEx stays 0 unless the code was 114, so the saved extended code is 0 for all other
-		' errors.
+		' lErrorEx stays 0 unless the code was OPOS_E_EXTENDED, so the saved extended code is 0 for
+		' all other errors.
 		m_lErrorExtSave1 = lErrorEx
 
 	End Sub
@@ -617,7 +617,7 @@ Friend Class CDWForm
 		RetValue2MsgEx = Common.ConvertErrorCode(lError)
 
 		' ResultCodeExtendedが設定されている場合
-		If (lError = 114) Then
+		If (lError = OPOS_E_EXTENDED) Then
 
 			' ResultCodeExtended取得
 			lErrorEx = CDW2.ResultCodeExtended
@@ -627,7 +627,7 @@ Friend Class CDWForm
 		End If
 
 		' RetValue2Msgに"リターンコード:"をセット
-		RetValue2Msg = My.Resources.ResourceManager.GetString("str" & 20101)
+		RetValue2Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0101)
 		RetValue2Msg = RetValue2Msg & RetValue2MsgEx
 
 		CDW2RetValue2.Text = RetValue2Msg
@@ -641,14 +641,14 @@ Friend Class CDWForm
 	Private Function DeviceNameGet_Proc(ByRef lDeviceType As Integer) As String
 		On Error Resume Next
 
-		DeviceNameGet_Proc = My.Resources.ResourceManager.GetString("str" & 20107)
+		DeviceNameGet_Proc = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_CDW)
 	End Function
 
 	Private Function CaptionSet_Proc(ByRef lDEV As Integer) As String
 		' CAPTION見出しを設定する（JPOSテスト・デバッグツール部分）
 		On Error Resume Next
 
-		CaptionSet_Proc = My.Resources.ResourceManager.GetString("str" & 20104)
+		CaptionSet_Proc = My.Resources.ResourceManager.GetString("str" & IDS_MENU_DLG_0002)
 	End Function
 	'
 	'------------------------------------------------------------------------------------------------------------------
@@ -760,7 +760,7 @@ Friend Class CDWForm
 
 		FontSet_Proc() ' フォントサイズ設定
 
-		nDevice = 3
+		nDevice = DEV_CDW
 		CaptionName = Me.CaptionSet_Proc(nDevice)
 		' This check runs before Me.Text is set, so only a copy already running carries the caption.
 		' If one exists, it is brought forward and End stops this process at once. FormClosed does
@@ -777,19 +777,19 @@ Friend Class CDWForm
 		CDW2btnExplain.Enabled = False
 
 		' 全てのボタンに機能を割り当て
-		btnClose.Text = My.Resources.ResourceManager.GetString("str" & 10001)
+		btnClose.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_CLOSE)
 
 		' 全てのフレームにテキストを割り当て
-		CDW1Group.Text = My.Resources.ResourceManager.GetString("str" & 20105)
-		CDW1btnExplain.Text = My.Resources.ResourceManager.GetString("str" & 10000)
+		CDW1Group.Text = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_CDW1)
+		CDW1btnExplain.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_EXPLAIN)
 		' The drawer controls stay hidden until an open succeeds in the StartProc methods.
 		CDW1btnOpenDrawer.Visible = False
 		CDW1DwState.Visible = False
 		CDW1static1.Visible = False
 		CDW1static2.Visible = False
 
-		CDW2Group.Text = My.Resources.ResourceManager.GetString("str" & 20106)
-		CDW2btnExplain.Text = My.Resources.ResourceManager.GetString("str" & 10000)
+		CDW2Group.Text = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_CDW2)
+		CDW2btnExplain.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_EXPLAIN)
 		CDW2btnOpenDrawer.Visible = False
 		CDW2DwState.Visible = False
 		CDW2static1.Visible = False
@@ -814,11 +814,11 @@ Friend Class CDWForm
 			' disabled.
 			CDW1RetValue2.Enabled = False
 			CDW1RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
-			CDW1RetValue1.Text = My.Resources.ResourceManager.GetString("str" & 20210)
+			CDW1RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_UNUSED)
 
 			CDW2RetValue2.Enabled = False
 			CDW2RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
-			CDW2RetValue1.Text = My.Resources.ResourceManager.GetString("str" & 20210)
+			CDW2RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_UNUSED)
 
 			FormInit_Proc = False
 			Exit Function

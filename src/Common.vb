@@ -131,7 +131,7 @@ Module Common
 
         ' Both must hold: ANSI code page 932 (CP_SHIFT_JIS) and a Japanese UI language. A Japanese
         ' UI on any other code page yields False.
-        If (&H3A4 = CodePageNum) And (&H11 = LangCode) Then
+        If (CP_SHIFT_JIS = CodePageNum) And (LANG_JAPANESE = LangCode) Then
             JpFlag = True
         Else
             JpFlag = False

@@ -154,7 +154,7 @@ Module Const_Renamed
     Public Const LARGESIZE As Short = 14					' 14x14
 
     ''' <summary>
-    ''' These are the same values that GetLanguageInfo tests as literals (&amp;H11 and &amp;H3A4).
+    ''' GetLanguageInfo tests the UI language and the ANSI code page against these two.
     ''' </summary>
     Public Const LANG_JAPANESE As Integer = &H11
     Public Const CP_SHIFT_JIS As Short = 932				' SHIFT-JIS
