@@ -445,16 +445,16 @@ Friend Class CDWForm
 	''' </summary>
 	Public Function GetInfo(ByVal lInfo As Integer) As String
 		Dim L As String
-		Dim stResult As String
+		Dim lLength As Integer
 		Dim Ret As String
 
 		' A buffer of 256 null characters receives the text.
 		Ret = New String(Chr(0), 256)
-		stResult = GetLocaleInfo(LOCALE_USER_DEFAULT, lInfo, Ret, Len(Ret)) 'Get Language information
-		If stResult > 0 Then
+		lLength = GetLocaleInfo(LOCALE_USER_DEFAULT, lInfo, Ret, Len(Ret)) 'Get Language information
+		If lLength > 0 Then
 			' The count returned includes the terminating null. For example, a return of 4 keeps 3
 			' characters. A return of 0 means failure and gives an empty string.
-			L = Strings.Left(Ret, stResult - 1)
+			L = Strings.Left(Ret, lLength - 1)
 		Else
 			L = ""
 		End If
@@ -767,7 +767,7 @@ Friend Class CDWForm
 		' not run, and no device has been opened yet.
 		handle = FindWindow(vbNullString, CaptionName)
 		If handle Then
-			SetForegroundWindow((handle))
+			SetForegroundWindow(handle)
 			End
 		End If
 		Me.Text = CaptionName

@@ -104,11 +104,11 @@ Module Common
         ' localized.
         Select Case lErrorExt
             Case Const_Renamed.OPOS_CALTETIX_ECASH_OPEN
-                ConvertExplanationRes_CDW = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_CALTETIX_ECASH_OPEN))
+                ConvertExplanationRes_CDW = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_CALTETIX_ECASH_OPEN)
             Case Const_Renamed.OPOS_CALTETIX_ECASH_SYSTEM
-                ConvertExplanationRes_CDW = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_CALTETIX_ECASH_SYSTEM))
+                ConvertExplanationRes_CDW = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_CALTETIX_ECASH_SYSTEM)
             Case Const_Renamed.OPOS_CALTETIX_ECASH_ETC
-                ConvertExplanationRes_CDW = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_CALTETIX_ECASH_ETC))
+                ConvertExplanationRes_CDW = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_CALTETIX_ECASH_ETC)
             Case Else
                 ConvertExplanationRes_CDW = "Other"
         End Select

@@ -39,7 +39,7 @@ Partial Friend Class ExplainForm
         End If
         '/30232
 
-        Me.Text = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_DLG_TITLE))
+        Me.Text = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_DLG_TITLE)
 
         ' This runs after the face and charset are chosen, so the 12-point size applies to the
         ' final font.
@@ -65,7 +65,7 @@ Partial Friend Class ExplainForm
         Static2.Font = VB6.FontChangeSize(Static2.Font, 12)
         btnOK.Font = VB6.FontChangeSize(btnOK.Font, 12)
 
-        btnOK.Text = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_CDW_DLG_CLOSE))
+        btnOK.Text = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_CDW_DLG_CLOSE)
 
     End Sub
 
@@ -87,31 +87,31 @@ Partial Friend Class ExplainForm
         Select Case lError
             Case Const_Renamed.OPOS_E_CLOSED
                 ' The key is "str20001", built from IDS_OPOS_E_CLOSED = &H4E21.
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_CLOSED))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_CLOSED)
             Case Const_Renamed.OPOS_E_CLAIMED
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_CLAIMED))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_CLAIMED)
             Case Const_Renamed.OPOS_E_NOTCLAIMED
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_NOTCLAIMED))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_NOTCLAIMED)
             Case Const_Renamed.OPOS_E_NOSERVICE
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_NOSERVICE))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_NOSERVICE)
             Case Const_Renamed.OPOS_E_DISABLED
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_DISABLED))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_DISABLED)
             Case Const_Renamed.OPOS_E_ILLEGAL
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_ILLEGAL))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_ILLEGAL)
             Case Const_Renamed.OPOS_E_NOHARDWARE
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_NOHARDWARE))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_NOHARDWARE)
             Case Const_Renamed.OPOS_E_OFFLINE
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_OFFLINE))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_OFFLINE)
             Case Const_Renamed.OPOS_E_NOEXIST
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_NOEXIST))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_NOEXIST)
             Case Const_Renamed.OPOS_E_EXISTS
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_EXISTS))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_EXISTS)
             Case Const_Renamed.OPOS_E_FAILURE
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_FAILURE))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_FAILURE)
             Case Const_Renamed.OPOS_E_TIMEOUT
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_TIMEOUT))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_TIMEOUT)
             Case Const_Renamed.OPOS_E_BUSY
-                rtn = My.Resources.ResourceManager.GetString("str" & CStr(Const_Renamed.IDS_OPOS_E_BUSY))
+                rtn = My.Resources.ResourceManager.GetString("str" & Const_Renamed.IDS_OPOS_E_BUSY)
             Case Const_Renamed.OPOS_E_EXTENDED
                 rtn = ConvertExplanationRes_CDW(lErrorExt)
             Case Else
@@ -133,17 +133,17 @@ Partial Friend Class ExplainForm
         ' GetLocaleInfo returns 0.
         Dim sReturn As String
         Dim sTmp As String
-        Dim i_Pos As String
+        Dim lLength As Integer
 
         'Buffer 256 characters
         sReturn = New String(Chr(0), 256)
 
         'Call GetInfoFromWindows 's Regional Settings user defined information
-        i_Pos = GetLocaleInfo(LOCALE_USER_DEFAULT, lInfo, sReturn, Len(sReturn))
+        lLength = GetLocaleInfo(LOCALE_USER_DEFAULT, lInfo, sReturn, Len(sReturn))
         ' The count returned includes the terminating null, so one character is dropped. For
         ' example, a return of 6 for "Japan" keeps 5 characters.
-        If i_Pos > 0 Then
-            sTmp = Strings.Left(sReturn, i_Pos - 1)
+        If lLength > 0 Then
+            sTmp = Strings.Left(sReturn, lLength - 1)
         Else
             sTmp = ""
         End If
