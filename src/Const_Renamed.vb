@@ -13,18 +13,18 @@ Module Const_Renamed
     ''' EXTENDED 114 maps to 20014. Keep both lists in step when adding a code.
     ''' </summary>
     Public Const IDS_OPOS_E_CLOSED As Short = &H4E21s                 '20001
-    Public Const IDS_OPOS_E_CLAIMED As Short = &H4E22s                'NO15
-    Public Const IDS_OPOS_E_NOTCLAIMED As Short = &H4E23s             'NO15
-    Public Const IDS_OPOS_E_NOSERVICE As Short = &H4E24s              'NO15
-    Public Const IDS_OPOS_E_DISABLED As Short = &H4E25s               'NO15
-    Public Const IDS_OPOS_E_ILLEGAL As Short = &H4E26s                'NO15
-    Public Const IDS_OPOS_E_NOHARDWARE As Short = &H4E27s             'NO15
-    Public Const IDS_OPOS_E_OFFLINE As Short = &H4E28s                'NO15
-    Public Const IDS_OPOS_E_NOEXIST As Short = &H4E29s                'NO15
-    Public Const IDS_OPOS_E_EXISTS As Short = &H4E2As                 'NO15
-    Public Const IDS_OPOS_E_FAILURE As Short = &H4E2Bs                'NO15
-    Public Const IDS_OPOS_E_TIMEOUT As Short = &H4E2Cs                'NO15
-    Public Const IDS_OPOS_E_BUSY As Short = &H4E2Ds                   'NO15
+    Public Const IDS_OPOS_E_CLAIMED As Short = &H4E22s                '20002
+    Public Const IDS_OPOS_E_NOTCLAIMED As Short = &H4E23s             '20003
+    Public Const IDS_OPOS_E_NOSERVICE As Short = &H4E24s              '20004
+    Public Const IDS_OPOS_E_DISABLED As Short = &H4E25s               '20005
+    Public Const IDS_OPOS_E_ILLEGAL As Short = &H4E26s                '20006
+    Public Const IDS_OPOS_E_NOHARDWARE As Short = &H4E27s             '20007
+    Public Const IDS_OPOS_E_OFFLINE As Short = &H4E28s                '20008
+    Public Const IDS_OPOS_E_NOEXIST As Short = &H4E29s                '20009
+    Public Const IDS_OPOS_E_EXISTS As Short = &H4E2As                 '20010
+    Public Const IDS_OPOS_E_FAILURE As Short = &H4E2Bs                '20011
+    Public Const IDS_OPOS_E_TIMEOUT As Short = &H4E2Cs                '20012
+    Public Const IDS_OPOS_E_BUSY As Short = &H4E2Ds                   '20013
     Public Const IDS_OPOS_E_EXTENDED As Short = &H4E2Es               '20014
 
     ''' <summary>
