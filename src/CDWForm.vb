@@ -287,46 +287,36 @@ Friend Class CDWForm
 
 	Private Sub OpenStatusDisplayProc_CDW1(ByRef lStatus As Integer)
 
-		Dim OpenStatusMsg As String
-
 		If lStatus = 1 Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
-
 			' FromOle(0) is black and FromOle(255) is red, because OLE colors store red in the low
 			' byte.
 			CDW1RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 			CDW1RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 
-			CDW1RetValue1.Text = OpenStatusMsg
+			CDW1RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 			CDW1RetValue2.Text = ""
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_02)
-			CDW1DwState.Text = OpenStatusMsg
+			CDW1DwState.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_02)
 		End If
 
 		If lStatus = 0 Then
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
-
 			CDW1RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 			CDW1RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 
-			CDW1RetValue1.Text = OpenStatusMsg
+			CDW1RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 			CDW1RetValue2.Text = ""
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_03)
-			CDW1DwState.Text = OpenStatusMsg
+			CDW1DwState.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_03)
 		End If
 
 		' For offline, the second line and the drawer state box keep their previous text. Only the
 		' first line turns red.
 		If lStatus = OPOS_PS_OFF_OFFLINE Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_04)
-
 			CDW1RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
 			CDW1RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
 
-			CDW1RetValue1.Text = OpenStatusMsg
+			CDW1RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_04)
 
 		End If
 
@@ -334,41 +324,31 @@ Friend Class CDWForm
 
 	Private Sub OpenStatusDisplayProc_CDW2(ByRef lStatus As Integer)
 
-		Dim OpenStatusMsg As String
-
 		If lStatus = 1 Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
-
 			CDW2RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 			CDW2RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 
-			CDW2RetValue1.Text = OpenStatusMsg
+			CDW2RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 			CDW2RetValue2.Text = ""
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_02)
-			CDW2DwState.Text = OpenStatusMsg
+			CDW2DwState.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_02)
 		End If
 
 		If lStatus = 0 Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
-
 			CDW2RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 			CDW2RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(0)
 
-			CDW2RetValue1.Text = OpenStatusMsg
+			CDW2RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 			CDW2RetValue2.Text = ""
 
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_03)
-			CDW2DwState.Text = OpenStatusMsg
+			CDW2DwState.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_03)
 		End If
 
 		If lStatus = OPOS_PS_OFF_OFFLINE Then
-			OpenStatusMsg = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_04)
-
 			CDW2RetValue1.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
 			CDW2RetValue2.ForeColor = System.Drawing.ColorTranslator.FromOle(255)
 
-			CDW2RetValue1.Text = OpenStatusMsg
+			CDW2RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_CDW_DLG_04)
 
 		End If
 
@@ -523,23 +503,15 @@ Friend Class CDWForm
 	''' Only an error display turns the Detail button back on. ForeColor is not reset here.
 	''' </summary>
 	Private Sub CDW1_MsgAreaInit_Proc()
-		Dim RetValue1Msg As String
-
 		CDW1btnExplain.Enabled = False
-		RetValue1Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
-
-		CDW1RetValue1.Text = RetValue1Msg
+		CDW1RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 		CDW1RetValue2.Text = ""
 
 	End Sub
 
 	Private Sub CDW2_MsgAreaInit_Proc()
-		Dim RetValue1Msg As String
-
 		CDW2btnExplain.Enabled = False
-		RetValue1Msg = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
-
-		CDW2RetValue1.Text = RetValue1Msg
+		CDW2RetValue1.Text = My.Resources.ResourceManager.GetString("str" & IDS_COMMON_0201)
 		CDW2RetValue2.Text = ""
 
 	End Sub
@@ -754,14 +726,12 @@ Friend Class CDWForm
 		' drawers.
 		Dim handle As Integer
 		Dim CaptionName As String
-		Dim nDevice As Integer
 
 		Init_Proc()   ' 日本語，英語切り替え
 
 		FontSet_Proc() ' フォントサイズ設定
 
-		nDevice = DEV_CDW
-		CaptionName = Me.CaptionSet_Proc(nDevice)
+		CaptionName = Me.CaptionSet_Proc(DEV_CDW)
 		' This check runs before Me.Text is set, so only a copy already running carries the caption.
 		' If one exists, it is brought forward and End stops this process at once. FormClosed does
 		' not run, and no device has been opened yet.

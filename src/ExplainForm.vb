@@ -70,10 +70,8 @@ Partial Friend Class ExplainForm
     End Sub
 
     Private Sub ExplanSet_Proc()
-        Dim sTemp As String
 
-        sTemp = ConvertExplanation(Common.m_lErrorSave, Common.m_lErrorExtSave)
-        Static2.Text = sTemp
+        Static2.Text = ConvertExplanation(Common.m_lErrorSave, Common.m_lErrorExtSave)
 
     End Sub
 
