@@ -482,7 +482,7 @@ Friend Class CDWForm
 	End Sub
 
 
-	Private Sub btnExplain_Click1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CDW1btnExplain.Click
+	Private Sub CDW1_btnExplain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CDW1btnExplain.Click
 		Dim ExplainForm As New ExplainForm
 
 		ExplainForm.ErrorCode = m_lErrorSave1
@@ -491,7 +491,7 @@ Friend Class CDWForm
 		VB6.ShowForm(ExplainForm, 1, Nothing)
 	End Sub
 
-	Private Sub btnExplain_Click2(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CDW2btnExplain.Click
+	Private Sub CDW2_btnExplain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CDW2btnExplain.Click
 		Dim ExplainForm As New ExplainForm
 
 		ExplainForm.ErrorCode = m_lErrorSave2
