@@ -243,8 +243,8 @@ Friend Class CDWForm
 			Select Case CDW.PowerNotify
 				Case OPOS_PN_ENABLED
 					lPowerState = CDW.PowerState
-					' OPOS_PS_OFF_OFFLINE means off or offline. Then the offline message is shown instead of the
-					' drawer state, which cannot be read from the device.
+					' OPOS_PS_OFF_OFFLINE means off or offline. Then the offline message is shown
+					' instead of the drawer state, which cannot be read from the device.
 					If lPowerState = OPOS_PS_OFF_OFFLINE Then
 						OpenStatusDisplay_Proc(OPOS_PS_OFF_OFFLINE, CdwNo)
 					Else
